@@ -82,8 +82,8 @@ Public Class DSEmployee
     End Function
 
     Protected Overrides Sub ReadXmlSerializable(ByVal reader As System.Xml.XmlReader)
-        ' Reset drops the current tables, which raises a Remove on Tables. The cached table field
-        ' stays Nothing until InitVars runs at the end.
+        ' Reset drops the current tables, which raises a Refresh on Tables. The cached table field
+        ' keeps the old table until InitVars runs at the end.
         Me.Reset()
         Dim ds As System.Data.DataSet
         ds = New System.Data.DataSet
